@@ -172,6 +172,101 @@ Public Class credential
     End Sub
 End Class
 
+'''<remarks/>
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.18408"),  _
+ System.SerializableAttribute(),  _
+ System.Diagnostics.DebuggerStepThroughAttribute(),  _
+ System.ComponentModel.DesignerCategoryAttribute("code"),  _
+ System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://service.cloud.qualeren.com/")>  _
+Public Class WSException
+    Inherits Object
+    Implements System.ComponentModel.INotifyPropertyChanged
+    
+    Private messageField As String
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlElementAttribute(Form:=System.Xml.Schema.XmlSchemaForm.Unqualified, Order:=0)>  _
+    Public Property message() As String
+        Get
+            Return Me.messageField
+        End Get
+        Set
+            Me.messageField = value
+            Me.RaisePropertyChanged("message")
+        End Set
+    End Property
+    
+    Public Event PropertyChanged As System.ComponentModel.PropertyChangedEventHandler Implements System.ComponentModel.INotifyPropertyChanged.PropertyChanged
+    
+    Protected Sub RaisePropertyChanged(ByVal propertyName As String)
+        RaiseEvent PropertyChanged(Me, New System.ComponentModel.PropertyChangedEventArgs(propertyName))
+    End Sub
+End Class
+
+'''<remarks/>
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.18408"),  _
+ System.SerializableAttribute(),  _
+ System.Diagnostics.DebuggerStepThroughAttribute(),  _
+ System.ComponentModel.DesignerCategoryAttribute("code"),  _
+ System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://service.cloud.qualeren.com/")>  _
+Public Class envelopeResp
+    Inherits Object
+    Implements System.ComponentModel.INotifyPropertyChanged
+    
+    Private envelopesField As String()
+    
+    '''<remarks/>
+    <System.Xml.Serialization.XmlElementAttribute("envelopes", Form:=System.Xml.Schema.XmlSchemaForm.Unqualified, Order:=0)>  _
+    Public Property envelopes() As String()
+        Get
+            Return Me.envelopesField
+        End Get
+        Set
+            Me.envelopesField = value
+            Me.RaisePropertyChanged("envelopes")
+        End Set
+    End Property
+    
+    Public Event PropertyChanged As System.ComponentModel.PropertyChangedEventHandler Implements System.ComponentModel.INotifyPropertyChanged.PropertyChanged
+    
+    Protected Sub RaisePropertyChanged(ByVal propertyName As String)
+        RaiseEvent PropertyChanged(Me, New System.ComponentModel.PropertyChangedEventArgs(propertyName))
+    End Sub
+End Class
+
+'''<remarks/>
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+ System.Diagnostics.DebuggerStepThroughAttribute(),  _
+ System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced),  _
+ System.ServiceModel.MessageContractAttribute(WrapperName:="buildEnvelope11", WrapperNamespace:="http://service.cloud.qualeren.com/", IsWrapped:=true)>  _
+Public Class buildEnvelope11Request
+    
+    '''<remarks/>
+    <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://service.cloud.qualeren.com/", Order:=0),  _
+     System.Xml.Serialization.XmlElementAttribute(Form:=System.Xml.Schema.XmlSchemaForm.Unqualified)>  _
+    Public credantial As credential
+    
+    '''<remarks/>
+    <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://service.cloud.qualeren.com/", Order:=1),  _
+     System.Xml.Serialization.XmlElementAttribute(Form:=System.Xml.Schema.XmlSchemaForm.Unqualified)>  _
+    Public alg As Integer
+    
+    '''<remarks/>
+    <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://service.cloud.qualeren.com/", Order:=2),  _
+     System.Xml.Serialization.XmlElementAttribute(Form:=System.Xml.Schema.XmlSchemaForm.Unqualified)>  _
+    Public envelope As Integer
+    
+    '''<remarks/>
+    <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://service.cloud.qualeren.com/", Order:=3),  _
+     System.Xml.Serialization.XmlElementAttribute("eb", Form:=System.Xml.Schema.XmlSchemaForm.Unqualified)>  _
+    Public eb() As envelopeBuilder
+    
+    '''<remarks/>
+    Public Sub New()
+        MyBase.New
+    End Sub
+End Class
+
 ''' <summary>
 ''' This is a wrapped message contract: the body is a buildEnvelope11Response element holding a
 ''' single unqualified return child. [return] is bracketed because Return is a keyword.
@@ -305,6 +400,29 @@ Public Class saBuilderLegacy
     End Sub
 End Class
 
+'''<remarks/>
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+ System.Diagnostics.DebuggerStepThroughAttribute(),  _
+ System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced),  _
+ System.ServiceModel.MessageContractAttribute(WrapperName:="createSA11", WrapperNamespace:="http://service.cloud.qualeren.com/", IsWrapped:=true)>  _
+Public Class createSA11Request
+    
+    '''<remarks/>
+    <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://service.cloud.qualeren.com/", Order:=0),  _
+     System.Xml.Serialization.XmlElementAttribute(Form:=System.Xml.Schema.XmlSchemaForm.Unqualified)>  _
+    Public credantial As credential
+    
+    '''<remarks/>
+    <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://service.cloud.qualeren.com/", Order:=1),  _
+     System.Xml.Serialization.XmlElementAttribute(Form:=System.Xml.Schema.XmlSchemaForm.Unqualified)>  _
+    Public saInfo As saBuilderLegacy
+    
+    '''<remarks/>
+    Public Sub New()
+        MyBase.New
+    End Sub
+End Class
+
 ''' <summary>
 ''' The reply of createSA11 is a single string, which the convenience overload returns as it
 ''' stands.
@@ -373,6 +491,7 @@ Public Class Sign11SrvClient
         MyBase.New
     End Sub
     
+#If NETFRAMEWORK Then
     '''<remarks/>
     Public Sub New(ByVal endpointConfigurationName As String)
         MyBase.New(endpointConfigurationName)
@@ -387,6 +506,8 @@ Public Class Sign11SrvClient
     Public Sub New(ByVal endpointConfigurationName As String, ByVal remoteAddress As System.ServiceModel.EndpointAddress)
         MyBase.New(endpointConfigurationName, remoteAddress)
     End Sub
+    
+#End If
     
     '''<remarks/>
     Public Sub New(ByVal binding As System.ServiceModel.Channels.Binding, ByVal remoteAddress As System.ServiceModel.EndpointAddress)
