@@ -506,7 +506,6 @@ Public Class Sign11SrvClient
     Public Sub New(ByVal endpointConfigurationName As String, ByVal remoteAddress As System.ServiceModel.EndpointAddress)
         MyBase.New(endpointConfigurationName, remoteAddress)
     End Sub
-    
 #End If
     
     '''<remarks/>
