@@ -1,6 +1,8 @@
 ' A plain stand-in for the remote Sign11Srv signing service, which cannot be had here. It answers
 ' createSA11 and buildEnvelope11 over SOAP 1.1 on an HttpListener prefix, computing every answer
-' from the request; it checks no credential or signature.
+' from the request; it checks no credential or signature. It reads requests with the library's
+' types but writes answers by hand in the service's element names, so that a client whose types
+' read other names fails.
 Public Class Sign11SrvStandIn
     Const Ns As String = "http://service.cloud.qualeren.com/"
     Const Soap As String = "http://schemas.xmlsoap.org/soap/envelope/"
@@ -48,39 +50,39 @@ Public Class Sign11SrvStandIn
             Try
                 Dim credantial = Read(Of credential)(operation("credantial"))
                 If credantial Is Nothing OrElse String.IsNullOrEmpty(credantial.userId) Then Throw New ArgumentException("credantial has no userId")
-                Dim answer As Object
-                If operation.LocalName = "createSA11" Then
+                Dim answers As New List(Of String)
+                Dim isCreateSA11 = operation.LocalName = "createSA11"
+                If isCreateSA11 Then
                     Dim saInfo = Read(Of saBuilderLegacy)(operation("saInfo"))
-                    answer = Convert.ToBase64String(SignedAttributes(saInfo.origHash, saInfo.now))
+                    answers.Add(Convert.ToBase64String(SignedAttributes(saInfo.origHash, saInfo.now)))
                 Else
-                    Dim envelopes As New List(Of String)
                     For Each eb As XmlElement In operation.GetElementsByTagName("eb")
-                        envelopes.Add(Convert.ToBase64String(Envelope(Read(Of envelopeBuilder)(eb))))
+                        answers.Add(Convert.ToBase64String(Envelope(Read(Of envelopeBuilder)(eb))))
                     Next
-                    answer = New envelopeResp() With {.envelopes = envelopes.ToArray()}
                 End If
                 writer.WriteStartElement(operation.LocalName & "Response", Ns)
-                Serializer(answer.GetType(), "return", "").Serialize(writer, answer)
+                writer.WriteStartElement("return", "")
+                For Each result As String In answers
+                    If isCreateSA11 Then writer.WriteString(result) Else writer.WriteElementString("envelopes", "", result)
+                Next
             Catch ex As Exception
                 context.Response.StatusCode = 500
                 writer.WriteStartElement("s", "Fault", Soap)
                 writer.WriteElementString("faultcode", "s:Server")
                 writer.WriteElementString("faultstring", ex.Message)
                 writer.WriteStartElement("detail")
-                Serializer(GetType(WSException), "WSException", Ns).Serialize(writer, New WSException() With {.message = ex.Message})
+                writer.WriteStartElement("WSException", Ns)
+                writer.WriteElementString("message", "", ex.Message)
             End Try
         End Using
         context.Response.ContentType = "text/xml; charset=utf-8"
         context.Response.OutputStream.Write(output.ToArray(), 0, CInt(output.Length))
     End Sub
 
-    Private Shared Function Serializer(type As Type, name As String, [namespace] As String) As XmlSerializer
-        Return New XmlSerializer(type, New XmlRootAttribute(name) With {.Namespace = [namespace]})
-    End Function
-
     Private Shared Function Read(Of T)(element As XmlElement) As T
         If element Is Nothing Then Return Nothing
-        Return CType(Serializer(GetType(T), element.LocalName, element.NamespaceURI).Deserialize(New XmlNodeReader(element)), T)
+        Dim root As New XmlRootAttribute(element.LocalName) With {.Namespace = element.NamespaceURI}
+        Return CType(New XmlSerializer(GetType(T), root).Deserialize(New XmlNodeReader(element)), T)
     End Function
 
     Private Shared Function Bytes(value As String, name As String) As Byte()
