@@ -29,8 +29,8 @@ Public Class ClientTests
     End Function
 
     ' Reads the signed attributes back and checks the digest and signing time that were sent.
-    Private Shared Sub AssertSignedAttributes(set11 As AsnReader)
-        Dim attributes = set11.ReadSetOf()
+    Private Shared Sub AssertSignedAttributes(reader As AsnReader)
+        Dim attributes = reader.ReadSetOf()
         Dim found As New Dictionary(Of String, AsnReader)
         While attributes.HasData
             Dim attribute = attributes.ReadSequence()
